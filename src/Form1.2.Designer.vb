@@ -1,0 +1,53 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnLeerFichero As System.Windows.Forms.Button
+    Friend WithEvents btnEscribirDispositivo As System.Windows.Forms.Button
+    Friend WithEvents pnlTitulo As System.Windows.Forms.Panel
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents btnCerrar As System.Windows.Forms.Button
+    Friend WithEvents lblTitulo As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Panel7 As System.Windows.Forms.Panel
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents cmbExtOut_State4 As System.Windows.Forms.ComboBox
+    Friend WithEvents nudExtOut_Temp4 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents nudExtOut_Temp1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label56 As System.Windows.Forms.Label
+    Friend WithEvents cmbExtOut_State1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label57 As System.Windows.Forms.Label
+    Friend WithEvents Label58 As System.Windows.Forms.Label
+    Friend WithEvents Label60 As System.Windows.Forms.Label
+    Friend WithEvents cmbExtOut_State2 As System.Windows.Forms.ComboBox
+    Friend WithEvents nudExtOut_Temp2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label62 As System.Windows.Forms.Label
+    Friend WithEvents cmbExtOut_State3 As System.Windows.Forms.ComboBox
+    Friend WithEvents nudExtOut_Temp3 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label63 As System.Windows.Forms.Label
+    Friend WithEvents Label64 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents cmbExt_Func4 As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbExt_State4 As System.Windows.Forms.ComboBox
+    Friend WithEvents nudExt_Temp4 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label59 As System.Windows.Forms.Label
+    Friend WithEvents nudAn1_FactB As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudAn1_vBatAl_OFF As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents nudAn1_vBatAl_ON As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents nudAn1_FactA As System.Windows.Forms.NumericUpDown
+    Friend WithEvents cmbAn1_FactB_Signo As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbAn2_FactB_Signo As System.Windows.Forms.ComboBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents nudAn2_FactB As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudAn2_vBatAl_OFF As System.Windows.Forms.NumericUpDown
+End Class
