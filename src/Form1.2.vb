@@ -13,14 +13,6 @@ Partial Public Class Form1
     Public mvarDatosRecibidosCOM() As Byte = {}
     Public mvarActivoDataReceived As Boolean = False
 
-    <DllImport("user32.DLL", EntryPoint:="ReleaseCapture")>
-    Private Shared Sub ReleaseCapture()
-    End Sub
-
-    <DllImport("user32.DLL", EntryPoint:="SendMessage")>
-    Private Shared Sub SendMessage(ByVal hWnd As System.IntPtr, ByVal wMsg As Integer, ByVal wParam As Integer, ByVal lParam As Integer)
-    End Sub
-
     ''' <summary>
     ''' Extended window style bits are OR-ed into the base parameters so the styles set by Windows
     ''' Forms are kept and this one is only added.

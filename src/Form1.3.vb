@@ -103,9 +103,9 @@ Partial Public Class Form1
             Cadena = Cadena & nudExt_Min4.Name & "@#@" & nudExt_Min4.Value & vbCrLf
 
 
-            ' Battery alarm and analog factor keys are written only in MSM mode. Files saved in
-            ' other modes lack these eight keys, plus the two power-battery keys.
-            If mvarModoUsuario = MODO_USUARIO.MSM Then
+            ' Battery alarm and analog factor keys are written only in TELSAREX mode, the mode in
+            ' which the file load reads them back.
+            If mvarModoUsuario = MODO_USUARIO.TELSAREX Then
                 Cadena = Cadena & nudAn1_vBatAl_ON.Name & "@#@" & nudAn1_vBatAl_ON.Value & vbCrLf
                 Cadena = Cadena & nudAn1_vBatAl_OFF.Name & "@#@" & nudAn1_vBatAl_OFF.Value & vbCrLf
                 Cadena = Cadena & nudAn1_FactA.Name & "@#@" & nudAn1_FactA.Value & vbCrLf

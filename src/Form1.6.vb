@@ -100,13 +100,13 @@ Partial Public Class Form1
                 Pos = Pos + 4
 
                 BytesToCoordGeograficas(Datos, Pos, Grados, Minutos, Ind)
-                nudLonB_grados.Value = Verificar_Limites_Control(Grados, nudLonB_grados, "Lat B (º)")
-                nudLonB_min.Value = Verificar_Limites_Control(Minutos, nudLonB_min, "Lat B (')")
+                nudLonB_grados.Value = Verificar_Limites_Control(Grados, nudLonB_grados, "Lon B (º)")
+                nudLonB_min.Value = Verificar_Limites_Control(Minutos, nudLonB_min, "Lon B (')")
                 cmbLonB.SelectedIndex = Ind
                 Pos = Pos + 4
 
                 Dim Cadena(0 To 47) As Byte
-                Array.Copy(Datos, Pos, Cadena, 0, 47)
+                Array.Copy(Datos, Pos, Cadena, 0, 48)
 
                 ' 48 bytes are 384 bits, which is 64 six-bit AIS characters.
                 Dim Mensaje As String = Bits6ToText(BytesToBits(Cadena), 0, -1)

@@ -492,31 +492,23 @@ stop_comunicacion: RespuestaValorada = "StopComunicacion"
     End Sub
 
     Private Sub CmbExt_Func1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbExt_Func1.SelectedIndexChanged
-        ' Only function index 1 keeps the minute field and its label. Any other choice hides them.
-        If cmbExt_Func1.SelectedIndex <> 1 Then
-            Label85.Visible = False
-            nudExt_Min1.Visible = False
-        End If
+        ' Only function index 1 shows the minute field and its label. Any other choice hides them.
+        Label85.Visible = (cmbExt_Func1.SelectedIndex = 1)
+        nudExt_Min1.Visible = (cmbExt_Func1.SelectedIndex = 1)
     End Sub
 
     Private Sub CmbExt_Func2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbExt_Func2.SelectedIndexChanged
-        If cmbExt_Func2.SelectedIndex <> 1 Then
-            Label86.Visible = False
-            nudExt_Min2.Visible = False
-        End If
+        Label86.Visible = (cmbExt_Func2.SelectedIndex = 1)
+        nudExt_Min2.Visible = (cmbExt_Func2.SelectedIndex = 1)
     End Sub
 
     Private Sub CmbExt_Func3_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbExt_Func3.SelectedIndexChanged
-        If cmbExt_Func3.SelectedIndex <> 1 Then
-            Label87.Visible = False
-            nudExt_Min3.Visible = False
-        End If
+        Label87.Visible = (cmbExt_Func3.SelectedIndex = 1)
+        nudExt_Min3.Visible = (cmbExt_Func3.SelectedIndex = 1)
     End Sub
     Private Sub CmbExt_Func4_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbExt_Func4.SelectedIndexChanged
-        If cmbExt_Func4.SelectedIndex <> 1 Then
-            Label88.Visible = False
-            nudExt_Min4.Visible = False
-        End If
+        Label88.Visible = (cmbExt_Func4.SelectedIndex = 1)
+        nudExt_Min4.Visible = (cmbExt_Func4.SelectedIndex = 1)
     End Sub
 
     Private Sub NudLatA_min_ValueChanged(sender As Object, e As EventArgs) Handles nudLatA_min.TextChanged, nudLatA_grados.TextChanged
@@ -604,7 +596,7 @@ stop_comunicacion: RespuestaValorada = "StopComunicacion"
         End If
     End Sub
 
-    Private Sub NudExt_Min1_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub NudExt_Min1_ValueChanged(sender As Object, e As EventArgs) Handles nudExt_Min1.TextChanged
         If nudExt_Min1.Text = "" Then
             nudExt_Min1.Text = "0"
         End If
@@ -616,7 +608,7 @@ stop_comunicacion: RespuestaValorada = "StopComunicacion"
         End If
     End Sub
 
-    Private Sub NudExt_Min2_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub NudExt_Min2_ValueChanged(sender As Object, e As EventArgs) Handles nudExt_Min2.TextChanged
         If nudExt_Min2.Text = "" Then
             nudExt_Min2.Text = "0"
         End If

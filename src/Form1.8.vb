@@ -206,7 +206,10 @@ Partial Public Class Form1
             lstTramas.Add(ArrayCopy(Trama_111_111))
 
             vLenData = 58
-            ReDim Preserve Trama_111_111(vLenData - 1)
+            ReDim Trama_111_111(vLenData - 1)
+            For i As Integer = 0 To vLenData - 1
+                Trama_111_111(i) = &HFF
+            Next
             Trama_111_111 = MontarTrama_EscrituraGeneral(1, 0, Trama_111_111, 112)
             lstTramas.Add(ArrayCopy(Trama_111_111))
 
@@ -223,7 +226,7 @@ Partial Public Class Form1
         nudEMA_SampleInterval.Maximum = nudEMA_TimeOut.Value
     End Sub
 
-    Private Sub TxtName_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TxtName_TextChanged(sender As Object, e As EventArgs) Handles txtName.TextChanged
         ImpedirCaracteresRaros(txtName)
     End Sub
 
@@ -262,7 +265,7 @@ Partial Public Class Form1
         End Try
     End Function
 
-    Private Sub btnIPConectar_click(sender As Object, e As EventArgs)
+    Private Sub btnIPConectar_click(sender As Object, e As EventArgs) Handles btnIPConectar.Click
         Try
             Dim strIP As String = txtIP.Text
             strIP = strIP.Replace(" ", "")
@@ -369,7 +372,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub lblWarning_TextChanged(sender As Object, e As EventArgs)
+    Private Sub lblWarning_TextChanged(sender As Object, e As EventArgs) Handles lblWarning.TextChanged
         Try
             ' The warning panel is shown exactly when the label has text.
             If lblWarning.Text = "" Then pnlWarning.Visible = False Else pnlWarning.Visible = True
@@ -380,7 +383,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub pnlWarning_Click(sender As Object, e As EventArgs)
+    Private Sub pnlWarning_Click(sender As Object, e As EventArgs) Handles pnlWarning.Click
         pnlWarning.Visible = False
     End Sub
 #End Region
