@@ -442,17 +442,18 @@ Partial Public Class Form1
     Private Function BytesToCoordGeograficas(ByVal datosIn As Byte(), ByVal posIni As Integer, ByRef grados As Integer, ByRef minutos As String, ByRef IndexDireccion As Integer)
         Try
 
-            ' This reverses the point encoding. A value above 2^31 becomes 2^31 - v, which is
-            ' negative, so grados is negative and IndexDireccion becomes 1. Example: 2173498648
-            ' gives -26015000, /600000 = -43.3583, so 43 degrees, "21.5" minutes and index 1.
+            ' This reverses the point encoding. A value of 2^31 or more has the hemisphere flag, so
+            ' IndexDireccion becomes 1, and it becomes 2^31 - v, zero or negative. Example:
+            ' 2173498648 gives -26015000, /600000 = -43.3583, so 43 degrees, "21.5" minutes and
+            ' index 1.
             Dim longitud As Int64 = BytesToUint32(datosIn, posIni, 4)
 
-            longitud = IIf(longitud > CLng(2 ^ 31), CLng(2 ^ 31) - longitud, longitud)
+            IndexDireccion = IIf(longitud >= CLng(2 ^ 31), 1, 0)
+            longitud = IIf(longitud >= CLng(2 ^ 31), CLng(2 ^ 31) - longitud, longitud)
             Dim auxDivisionEntera As Double
             auxDivisionEntera = longitud / 600000
             grados = CInt(Math.Truncate(auxDivisionEntera))
             minutos = Math.Abs(Math.Round(((auxDivisionEntera - grados) * 60), 4))
-            IndexDireccion = IIf(grados < 0, 1, 0)
             grados = Math.Abs(grados)
         Catch ex As Exception
             MsgBox(ex.Message, vbCritical)

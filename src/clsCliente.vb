@@ -52,8 +52,10 @@ Public Class clsCliente
     End Sub
 
     Public Sub Desconectar()
-        If mvarCliente IsNot Nothing Then mvarCliente.Close()
+        'Se olvida antes de cerrarlo, para que su hilo de recepción no lo tome por un cierre del servidor.
+        Dim cliente As TcpClient = mvarCliente
         mvarCliente = Nothing
+        If cliente IsNot Nothing Then cliente.Close()
     End Sub
 
     Private Sub Entregar(ByVal datos() As Byte)
