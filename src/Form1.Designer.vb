@@ -698,7 +698,7 @@ Partial Class Form1
         Me.Panel11.Location = New System.Drawing.Point(10, 8)
         Me.Panel11.Name = "Panel11"
         Me.Panel11.Padding = New System.Windows.Forms.Padding(1)
-        Me.Panel11.Size = New System.Drawing.Size(370, 150)
+        Me.Panel11.Size = New System.Drawing.Size(370, 145)
         Me.Panel11.TabIndex = 0
         '
         'Panel12
@@ -716,7 +716,7 @@ Partial Class Form1
         Me.Panel12.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Panel12.Location = New System.Drawing.Point(1, 1)
         Me.Panel12.Name = "Panel12"
-        Me.Panel12.Size = New System.Drawing.Size(368, 148)
+        Me.Panel12.Size = New System.Drawing.Size(368, 143)
         Me.Panel12.TabIndex = 0
         '
         'Label71
