@@ -344,7 +344,7 @@ Public Class PruebasForm1
     End Sub
 
     <Fact>
-    Public Sub Reglas_DeCamposDependientes()
+    Public Sub Mensajes21y12_HabilitanSusPaneles()
         EnHiloUI(Sub()
                      Using f As Form1 = AbrirFormulario()
                          Dim msg21 As CheckBox = Ctl(Of CheckBox)(f, "chkAIS_Msg21"), msg12 As CheckBox = Ctl(Of CheckBox)(f, "chkAIS_Msg12")
@@ -354,13 +354,25 @@ Public Class PruebasForm1
                          msg21.Checked = False
                          msg12.Checked = True
                          Assert.Equal({False, True}, {Ctl(Of Panel)(f, "pnlMsg21").Enabled, Ctl(Of Panel)(f, "pnlMsg12").Enabled})
+                     End Using
+                 End Sub)
+    End Sub
 
-                         'El tiempo de validez limita el intervalo de muestreo.
+    <Fact>
+    Public Sub TiempoDeValidezEMA_LimitaElIntervalo()
+        EnHiloUI(Sub()
+                     Using f As Form1 = AbrirFormulario()
                          Nud(f, "nudEMA_SampleInterval").Value = 8
                          Nud(f, "nudEMA_TimeOut").Value = 5
                          Assert.Equal({5, 5}, {Nud(f, "nudEMA_SampleInterval").Maximum, Nud(f, "nudEMA_SampleInterval").Value})
+                     End Using
+                 End Sub)
+    End Sub
 
-                         'Solo la función 1 de una entrada muestra sus minutos.
+    <Fact>
+    Public Sub FuncionUnoDeEntrada_MuestraLosMinutos()
+        EnHiloUI(Sub()
+                     Using f As Form1 = AbrirFormulario()
                          Btn(f, "btnExternals").PerformClick()
                          For n As Integer = 1 To 4
                              Cmb(f, "cmbExt_Func" & n).SelectedIndex = 1
