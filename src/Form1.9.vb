@@ -58,6 +58,15 @@ Partial Public Class Form1
         Return True
     End Function
 
+    ''' <summary>Quita lo que el nombre ASCII no admite (fuera del ASCII imprimible) sin mover el cursor.</summary>
+    Private Sub ImpedirCaracteresRaros(ByVal txt As TextBox)
+        Dim limpio As New String(txt.Text.Where(Function(c) c >= " "c AndAlso c <= "~"c).ToArray())
+        If limpio = txt.Text Then Return
+        Dim posicion As Integer = Math.Max(0, txt.SelectionStart - (txt.Text.Length - limpio.Length))
+        txt.Text = limpio
+        txt.SelectionStart = posicion
+    End Sub
+
     'Los bytes del puerto serie van al mismo búfer que los de TCP.
     Private Sub comActivo_DataReceived(sender As Object, e As SerialDataReceivedEventArgs) Handles comActivo.DataReceived
         Try

@@ -154,13 +154,4 @@ Public Module modTramas
 
 #End Region
 
-    ''' <summary>Quita lo que el nombre ASCII no admite (fuera del ASCII imprimible) sin mover el cursor.</summary>
-    Public Sub ImpedirCaracteresRaros(ByVal txt As TextBox)
-        Dim limpio As New String(txt.Text.Where(Function(c) c >= " "c AndAlso c <= "~"c).ToArray())
-        If limpio = txt.Text Then Return
-        Dim cursor As Integer = Math.Max(0, txt.SelectionStart - (txt.Text.Length - limpio.Length))
-        txt.Text = limpio
-        txt.SelectionStart = cursor
-    End Sub
-
 End Module
