@@ -501,9 +501,6 @@ Partial Public Class Form1
 
             mvarModoUsuario = My.Settings.TipoUsuario
 
-
-            mvarModoUsuario = MODO_USUARIO.TELSAREX
-
             ' The Analog tab button is shown only in the TELSAREX user mode.
             If mvarModoUsuario = MODO_USUARIO.TELSAREX Then
                 btnAnalog.Visible = True

@@ -136,11 +136,11 @@ Partial Public Class Form1
             If fScfg.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 ' Opening the StreamWriter this way overwrites any existing file rather than
                 ' appending, and it encodes the text as UTF-8.
-                Dim objWriter As New System.IO.StreamWriter(fScfg.FileName)
-                ' The text already ends with vbCrLf, so WriteLine leaves an extra empty line at
-                ' the end of the file.
-                objWriter.WriteLine(Cadena)
-                objWriter.Close()
+                Using objWriter As New System.IO.StreamWriter(fScfg.FileName)
+                    ' The text already ends with vbCrLf, so WriteLine leaves an extra empty line at
+                    ' the end of the file.
+                    objWriter.WriteLine(Cadena)
+                End Using
                 ' A failed write throws before this point and goes to the Catch block. This check
                 ' only confirms that the path exists afterwards.
                 If File.Exists(fScfg.FileName) Then

@@ -241,7 +241,7 @@ Partial Public Class Form1
             cmbListaPuertos.Items.Add("IP")
             ' The previous choice is restored only if that port is still listed after the refresh.
             If cmbListaPuertos.FindStringExact(elCOMseleccionado) > -1 Then
-                cmbListaPuertos.SelectedText = elCOMseleccionado
+                cmbListaPuertos.SelectedIndex = cmbListaPuertos.FindStringExact(elCOMseleccionado)
             End If
 
         Catch ex As Exception
@@ -267,7 +267,7 @@ Partial Public Class Form1
             'Establece parámetros de conexión serie
             'puerto COM
             comActivo.WriteTimeout = 7000
-            comActivo.PortName = cmbListaPuertos.SelectedItem
+            comActivo.PortName = cmbListaPuertos.Text
             ' Parity and stop bits are not set here, so they keep whatever values comActivo
             ' already has.
             comActivo.BaudRate = 38400

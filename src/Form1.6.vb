@@ -368,7 +368,7 @@ Partial Public Class Form1
 
                 Aux2 = BytesToUint32(Datos, Pos, 3)
                 Pos = Pos + 3
-                nudAn2_FactA.Value = Verificar_Limites_Control(Aux2 / 100, nudAn1_FactA, "An 2: Factor A")
+                nudAn2_FactA.Value = Verificar_Limites_Control(Aux2 / 100, nudAn2_FactA, "An 2: Factor A")
 
                 Aux2 = BytesToUint32(Datos, Pos, 4)
                 Pos = Pos + 4

@@ -336,6 +336,7 @@ stop_comunicacion: RespuestaValorada = "StopComunicacion"
                 Me.Cursor = Cursors.Default
                 HabilitarControles(True)
                 DesconectarCom()
+                Throw
             End Try
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -462,6 +463,7 @@ stop_comunicacion: RespuestaValorada = "StopComunicacion"
                 pnlIP.Enabled = False
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 

@@ -126,7 +126,7 @@ Partial Public Class Form1
     Private Sub BtnBorrarMemo_Click(sender As Object, e As EventArgs) Handles btnBorrarMemo.Click
         Try
             ' Only an explicit No aborts. Any other result continues to the wipe.
-            If MsgBox("All the configuration will be remove!! Are you sure??", CType(MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, MsgBoxStyle)) = MsgBoxResult.No Then
+            If MsgBox("All the configuration will be remove!! Are you sure??", CType(MsgBoxStyle.YesNo + MsgBoxStyle.Critical, MsgBoxStyle)) = MsgBoxResult.No Then
                 HabilitarControles(True) : Me.Cursor = Cursors.Default : Exit Sub
             End If
 

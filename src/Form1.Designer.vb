@@ -638,7 +638,7 @@ Partial Class Form1
         Me.TabControl1.Controls.Add(Me.TabPage2)
         Me.TabControl1.Controls.Add(Me.TabPage3)
         Me.TabControl1.Controls.Add(Me.TabPage4)
-        Me.TabControl1.ItemSize = New System.Drawing.Size(80, 28)
+        Me.TabControl1.ItemSize = New System.Drawing.Size(60, 28)
         Me.TabControl1.Location = New System.Drawing.Point(240, 48)
         Me.TabControl1.Name = "TabControl1"
         Me.TabControl1.Size = New System.Drawing.Size(750, 600)

@@ -39,7 +39,9 @@ Public Module Ayudantes
         If fallo IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(fallo).Throw()
     End Sub
 
-    Public Function AbrirFormulario() As Form1
+    'El modo de usuario se lee al cargar el formulario; 0 es el usuario sin modo.
+    Public Function AbrirFormulario(Optional modo As MODO_USUARIO = 0) As Form1
+        Ajuste("TipoUsuario") = CInt(modo)
         Dim f As New Form1()
         'Al cerrar el formulario de una prueba se cierra su conexión, antes de parar la baliza.
         AddHandler f.HandleDestroyed, Sub() f.ClienteIP.Desconectar()
@@ -65,11 +67,17 @@ Public Module Ayudantes
         End While
     End Sub
 
-    Public Function Ajuste(nombre As String) As Object
-        Dim tipo As Type = GetType(Form1).Assembly.GetType("StationCoast.My.MySettings")
-        Dim ajustes As Object = tipo.GetProperty("Default", BindingFlags.Public Or BindingFlags.Static).GetValue(Nothing)
-        Return tipo.GetProperty(nombre).GetValue(ajustes)
-    End Function
+    Private ReadOnly tipoAjustes As Type = GetType(Form1).Assembly.GetType("StationCoast.My.MySettings")
+    Private ReadOnly ajustes As Object = tipoAjustes.GetProperty("Default", BindingFlags.Public Or BindingFlags.Static).GetValue(Nothing)
+
+    Public Property Ajuste(nombre As String) As Object
+        Get
+            Return tipoAjustes.GetProperty(nombre).GetValue(ajustes)
+        End Get
+        Set(valor As Object)
+            tipoAjustes.GetProperty(nombre).SetValue(ajustes, valor)
+        End Set
+    End Property
 
     'Elige IP en la lista de puertos y abre la conexión con la baliza simulada.
     Public Sub ConectarIP(f As Form1, puerto As Integer)

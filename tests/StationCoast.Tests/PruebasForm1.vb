@@ -33,6 +33,8 @@ Public Class PruebasForm1
                          Assert.Equal("RS485 Slave", Cmb(f, "cmbEMA_TipoComm").Items(3))
                          Assert.Equal(0, Cmb(f, "cmbCanal2").SelectedIndex)
                          Assert.Equal("Version " & CTE_VERSION, Ctl(Of Label)(f, "lblVersion").Text)
+                         'La página Analog es solo del modo TELSAREX.
+                         Assert.False(Btn(f, "btnAnalog").Visible)
                          Assert.Empty(d.Textos)
                      End Using
                  End Sub)
@@ -41,8 +43,9 @@ Public Class PruebasForm1
     <Fact>
     Public Sub BotonesDePagina_SeleccionanSuPagina()
         EnHiloUI(Sub()
-                     Using f As Form1 = AbrirFormulario()
+                     Using f As Form1 = AbrirFormulario(MODO_USUARIO.TELSAREX)
                          Dim tab As TabControl = Ctl(Of TabControl)(f, "TabControl1")
+                         Assert.True(Btn(f, "btnAnalog").Visible)
                          Btn(f, "btnExternals").PerformClick()
                          Assert.Equal(1, tab.SelectedIndex)
                          Btn(f, "btnAnalog").PerformClick()
@@ -129,6 +132,14 @@ Public Class PruebasForm1
         EnHiloUI(Sub()
                      Using b As New Baliza(), f As Form1 = AbrirFormulario()
                          ConectarIP(f, b.Puerto)
+                         'El usuario sin modo lee la baliza antes de escribirla.
+                         Using d As New Dialogos()
+                             Btn(f, "btnEscribirDispositivo").PerformClick()
+                             Assert.Equal({"You must read the beacon before editing."}, d.Textos)
+                             Btn(f, "btnLeerDispositivo").PerformClick()
+                         End Using
+                         'La lectura de una baliza vacía deja los campos sin elegir.
+                         Cmb(f, "cmbCanal3").SelectedIndex = 0
                          RellenarConfiguracion(f, "HELLO WORLD")
                          Using d As New Dialogos("Yes")
                              Btn(f, "btnEscribirDispositivo").PerformClick()
@@ -153,10 +164,11 @@ Public Class PruebasForm1
     Public Sub Lectura_DevuelveLoEscritoYAvisaDeBalizaVacia()
         Dim mensaje As String = "ABCDEFGHIJKLMNOPQRSTUVWXYZ 0123456789 ABCDEFGHIJKLMNOPQRSTUVWXYZ"
         EnHiloUI(Sub()
-                     Using b As New Baliza(), vacia As New Baliza(), f As Form1 = AbrirFormulario()
+                     Using b As New Baliza(), vacia As New Baliza(), f As Form1 = AbrirFormulario(MODO_USUARIO.MSM)
                          ConectarIP(f, b.Puerto)
                          RellenarConfiguracion(f, mensaje, "cmbCanal3")
                          Cmb(f, "cmbLonB").SelectedIndex = 1
+                         Nud(f, "nudLonB_min").Value = 30
                          Using d As New Dialogos("Yes")
                              Btn(f, "btnEscribirDispositivo").PerformClick()
                          End Using
@@ -171,6 +183,7 @@ Public Class PruebasForm1
                          Assert.Equal(1, Cmb(f, "cmbLatA").SelectedIndex)
                          Assert.Equal(24.1234D, Nud(f, "nudLonA_min").Value)
                          Assert.Equal({1, 1}, {Cmb(f, "cmbLonA").SelectedIndex, Cmb(f, "cmbLonB").SelectedIndex})
+                         Assert.Equal({0, 30}, {Nud(f, "nudLonB_grados").Value, Nud(f, "nudLonB_min").Value})
                          Assert.Equal(mensaje, Ctl(Of TextBox)(f, "txtAIS_Mensaje").Text)
                          Assert.Equal({0, 3}, {Cmb(f, "cmbCanal2").SelectedIndex, Cmb(f, "cmbCanal3").SelectedIndex})
                          Assert.Equal({20, 15, 7}, {Nud(f, "nudEMA_TimeOut").Value, Nud(f, "nudEMA_SampleInterval").Value, Nud(f, "nudEMA_RetardoIni").Value})
@@ -232,7 +245,7 @@ Public Class PruebasForm1
     Public Sub Fichero_GuardaYCargaTodosLosCampos()
         Dim ruta As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".stc")
         EnHiloUI(Sub()
-                     Using f As Form1 = AbrirFormulario(), g As Form1 = AbrirFormulario()
+                     Using f As Form1 = AbrirFormulario(MODO_USUARIO.TELSAREX), g As Form1 = AbrirFormulario(MODO_USUARIO.TELSAREX)
                          Dim d As New Dialogos()
                          For Each nombre In Campos(f).Keys
                              Dim c As Control = f.Controls.Find(nombre, True)(0)
@@ -286,7 +299,7 @@ Public Class PruebasForm1
     End Sub
 
     <Fact>
-    Public Sub PuertoSerie_SinPuertoElegidoAvisa()
+    Public Sub PuertoSerie_AvisaSinPuertoYUsaElEscrito()
         EnHiloUI(Sub()
                      Using d As New Dialogos(), f As Form1 = AbrirFormulario()
                          Dim puertos As ComboBox = Cmb(f, "cmbListaPuertos")
@@ -295,6 +308,11 @@ Public Class PruebasForm1
                          Btn(f, "btnLeerDispositivo").PerformClick()
                          Btn(f, "btnEscribirDispositivo").PerformClick()
                          Assert.Equal({"You must select a valid serial port", "You must select a valid serial port"}, d.Textos)
+                         'Un puerto escrito, sin elegirlo en la lista, es el que se intenta abrir.
+                         puertos.Text = "COM7"
+                         Btn(f, "btnLeerDispositivo").PerformClick()
+                         Dim com As IO.Ports.SerialPort = GetType(Form1).GetProperty("comActivo", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
+                         Assert.Equal("COM7", com.PortName)
                      End Using
                  End Sub)
     End Sub
@@ -302,7 +320,7 @@ Public Class PruebasForm1
     <Fact>
     Public Sub SalidaDeResetRepetida_ImpideGuardarYEscribir()
         EnHiloUI(Sub()
-                     Using b As New Baliza(), d As New Dialogos(), f As Form1 = AbrirFormulario()
+                     Using b As New Baliza(), d As New Dialogos(), f As Form1 = AbrirFormulario(MODO_USUARIO.MSM)
                          ConectarIP(f, b.Puerto)
                          RellenarConfiguracion(f, "")
                          Cmb(f, "cmbCanal2").SelectedIndex = 1
