@@ -351,9 +351,9 @@ Partial Public Class Form1
 
                 Aux2 = BytesToUint32(Datos, Pos, 4)
                 Pos = Pos + 4
-                ' Values above 2147483648 encode negatives as 2147483648 minus the value, e.g.
-                ' 2147483748 gives -100. Exactly 2147483648 stays positive.
-                Aux2 = IIf(Aux2 > 2147483648, 2147483648 - Aux2, Aux2)
+                ' Values from 2147483648 up encode negatives as 2147483648 minus the value, e.g.
+                ' 2147483748 gives -100. Exactly 2147483648 is a negative zero and gives 0.
+                Aux2 = IIf(Aux2 >= 2147483648, 2147483648 - Aux2, Aux2)
 
                 ' Index 1 of the sign combo means negative. The box shows the magnitude in
                 ' hundredths, e.g. -100 shows 1.00.
@@ -372,7 +372,7 @@ Partial Public Class Form1
 
                 Aux2 = BytesToUint32(Datos, Pos, 4)
                 Pos = Pos + 4
-                Aux2 = IIf(Aux2 > 2147483648, 2147483648 - Aux2, Aux2)
+                Aux2 = IIf(Aux2 >= 2147483648, 2147483648 - Aux2, Aux2)
                 cmbAn2_FactB_Signo.SelectedIndex = IIf(Aux2 < 0, 1, 0)
                 nudAn2_FactB.Value = Verificar_Limites_Control(Math.Abs(Aux2) / 100, nudAn2_FactB, "An 2: Factor B")
 

@@ -169,6 +169,7 @@ Public Class PruebasForm1
                          RellenarConfiguracion(f, mensaje, "cmbCanal3")
                          Cmb(f, "cmbLonB").SelectedIndex = 1
                          Nud(f, "nudLonB_min").Value = 30
+                         Cmb(f, "cmbAn2_FactB_Signo").SelectedIndex = 1
                          Using d As New Dialogos("Yes")
                              Btn(f, "btnEscribirDispositivo").PerformClick()
                          End Using
@@ -189,6 +190,7 @@ Public Class PruebasForm1
                          Assert.Equal({20, 15, 7}, {Nud(f, "nudEMA_TimeOut").Value, Nud(f, "nudEMA_SampleInterval").Value, Nud(f, "nudEMA_RetardoIni").Value})
                          Assert.Equal(1, Cmb(f, "cmbAn1_FactB_Signo").SelectedIndex)
                          Assert.Equal(1.25D, Nud(f, "nudAn1_FactB").Value)
+                         Assert.Equal(0D, Nud(f, "nudAn2_FactB").Value)
                          Assert.Equal("BUOY 1", Ctl(Of TextBox)(f, "txtName").Text)
 
                          ConectarIP(f, vacia.Puerto)
