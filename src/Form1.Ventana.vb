@@ -139,23 +139,21 @@ Partial Public Class Form1
     Private Sub cmbCanal2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbCanal2.SelectedIndexChanged
         Try
             Dim vNuevaLocation As Point = New Point
-            Dim vAnteriorValue As Integer
-            Dim vActualValue As Integer
+            Dim vDispositivoCanal2 As Integer
+            Dim vDispositivoCanal3 As Integer
 
-            ' Despite the names, vAnteriorValue is always the channel 2 index and vActualValue the
-            ' channel 3 index, in both handlers. Index 0 means no device, 1 External Beacon, 2
-            ' Open Channel, 3 EMA, so the designer item order must match these cases.
-            vAnteriorValue = cmbCanal2.SelectedIndex
-            vActualValue = cmbCanal3.SelectedIndex
+            ' The cases follow ENUM_PUERTOS, so the designer item order must match it.
+            vDispositivoCanal2 = cmbCanal2.SelectedIndex
+            vDispositivoCanal3 = cmbCanal3.SelectedIndex
 
             ' Index 0 may appear on both channels; only a real device is refused as a duplicate.
             ' The revert sets SelectedIndex again, so this handler runs a second time with the
             ' last accepted value, which differs from channel 3 and is accepted.
-            If vAnteriorValue > 0 And vAnteriorValue = vActualValue Then
+            If vDispositivoCanal2 > 0 And vDispositivoCanal2 = vDispositivoCanal3 Then
                 MsgBox("Device already selected.")
                 cmbCanal2.SelectedIndex = mvarUltimoDispSeleccionado_Canal_2
             Else
-                mvarUltimoDispSeleccionado_Canal_2 = vAnteriorValue
+                mvarUltimoDispSeleccionado_Canal_2 = vDispositivoCanal2
 
                 ' A panel's Tag holds the channel that owns it (0 none, 2 or 3). Only panels owned
                 ' by channel 2 are hidden, so a panel shown for channel 3 stays visible.
@@ -172,8 +170,8 @@ Partial Public Class Form1
                     pnlEMA.Visible = False
                 End If
 
-                Select Case vAnteriorValue
-                    Case 1 'External Baliza:
+                Select Case vDispositivoCanal2
+                    Case ENUM_PUERTOS.BaseStation
                         pnlEB.Tag = 2
                         lblEB_Channel.Text = "Channel 2"
                         pnlEB.Location = New Point(10, 170)
@@ -182,13 +180,13 @@ Partial Public Class Form1
                         ' channel 2 panel 120 high at y 170, the channel 3 panel goes to (10,
                         ' 290).
                         vNuevaLocation = New Point(10, 170 + pnlEB.Height)
-                    Case 2 'Open Channel:
+                    Case ENUM_PUERTOS.Oceancom
                         pnlOC.Tag = 2
                         lblOC_Channel.Text = "Channel 2"
                         pnlOC.Location = New Point(10, 170)
                         pnlOC.Visible = True
                         vNuevaLocation = New Point(10, 170 + pnlOC.Height)
-                    Case 3 'EMA:
+                    Case ENUM_PUERTOS.EMA
                         pnlEMA.Tag = 2
                         lblEMA_Channel.Text = "Channel 2"
                         pnlEMA.Location = New Point(10, 170)
@@ -200,18 +198,18 @@ Partial Public Class Form1
                         nudEMA_TimeOut.Value = 10
                         nudEMA_SampleInterval.Maximum = nudEMA_TimeOut.Value
                         nudEMA_SampleInterval.Value = 5
-                    Case 0
+                    Case ENUM_PUERTOS.Deshabilitado
                         vNuevaLocation = New Point(10, 170)
                 End Select
 
                 ' The channel 3 panel keeps its device but must move to follow the new height of
                 ' the channel 2 slot.
-                Select Case vActualValue
-                    Case 1
+                Select Case vDispositivoCanal3
+                    Case ENUM_PUERTOS.BaseStation
                         pnlEB.Location = vNuevaLocation
-                    Case 2
+                    Case ENUM_PUERTOS.Oceancom
                         pnlOC.Location = vNuevaLocation
-                    Case 3
+                    Case ENUM_PUERTOS.EMA
                         pnlEMA.Location = vNuevaLocation
                 End Select
 
@@ -224,21 +222,21 @@ Partial Public Class Form1
     Private Sub cmbCanal3_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbCanal3.SelectedIndexChanged
         Try
             Dim vNuevaLocation As Point = New Point
-            Dim vAnteriorValue As Integer
-            Dim vActualValue As Integer
+            Dim vDispositivoCanal2 As Integer
+            Dim vDispositivoCanal3 As Integer
 
             ' Channel 3 never moves the channel 2 panel. It only takes its own position from the
             ' device currently on channel 2.
-            vAnteriorValue = cmbCanal2.SelectedIndex
-            vActualValue = cmbCanal3.SelectedIndex
+            vDispositivoCanal2 = cmbCanal2.SelectedIndex
+            vDispositivoCanal3 = cmbCanal3.SelectedIndex
 
             ' The duplicate test is mirrored on the channel 3 index, so choosing no device is
             ' always accepted.
-            If vActualValue > 0 And vAnteriorValue = vActualValue Then
+            If vDispositivoCanal3 > 0 And vDispositivoCanal2 = vDispositivoCanal3 Then
                 MsgBox("Device already selected.")
                 cmbCanal3.SelectedIndex = mvarUltimoDispSeleccionado_Canal_3
             Else
-                mvarUltimoDispSeleccionado_Canal_3 = vActualValue
+                mvarUltimoDispSeleccionado_Canal_3 = vDispositivoCanal3
 
                 If pnlOC.Tag = 3 Then
                     pnlOC.Tag = 0
@@ -253,29 +251,29 @@ Partial Public Class Form1
                     pnlEMA.Visible = False
                 End If
 
-                Select Case vAnteriorValue
-                    Case 0
+                Select Case vDispositivoCanal2
+                    Case ENUM_PUERTOS.Deshabilitado
                         vNuevaLocation = New Point(10, 170)
-                    Case 1 'External Baliza:
+                    Case ENUM_PUERTOS.BaseStation
                         vNuevaLocation = New Point(10, 170 + pnlEB.Height)
-                    Case 2 'Open Channel:
+                    Case ENUM_PUERTOS.Oceancom
                         vNuevaLocation = New Point(10, 170 + pnlOC.Height)
-                    Case 3 'EMA:
+                    Case ENUM_PUERTOS.EMA
                         vNuevaLocation = New Point(10, 170 + pnlEMA.Height)
                 End Select
 
-                Select Case vActualValue
-                    Case 1 'External Baliza:
+                Select Case vDispositivoCanal3
+                    Case ENUM_PUERTOS.BaseStation
                         pnlEB.Tag = 3
                         lblEB_Channel.Text = "Channel 3"
                         pnlEB.Location = vNuevaLocation
                         pnlEB.Visible = True
-                    Case 2 'Open Channel:
+                    Case ENUM_PUERTOS.Oceancom
                         pnlOC.Tag = 3
                         lblOC_Channel.Text = "Channel 3"
                         pnlOC.Location = vNuevaLocation
                         pnlOC.Visible = True
-                    Case 3 'EMA:
+                    Case ENUM_PUERTOS.EMA
                         pnlEMA.Tag = 3
                         lblEMA_Channel.Text = "Channel 3"
                         pnlEMA.Location = vNuevaLocation
