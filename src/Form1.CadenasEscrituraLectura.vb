@@ -141,7 +141,7 @@ Partial Public Class Form1
                 ReDim datosIn(7 - 1)
                 i = 0
                 Select Case cmbCanal2.SelectedIndex '//1 EIA-485 //2 SERIE_OC //3 EMA
-                    Case 1
+                    Case ENUM_PUERTOS.BaseStation
                         datosIn(i) = CType(cmbEB_TipoComm.SelectedIndex + 1, Byte) : i += 1
                         datosIn(i) = CType(cmbEB_Baudrate.SelectedIndex, Byte) : i += 1
                         datosIn(i) = CType(cmbEB_ResetOutput.SelectedIndex, Byte) : i += 1
@@ -154,7 +154,7 @@ Partial Public Class Form1
                         ' conversion and the method returns Nothing. The conversion rounds halves
                         ' to even.
                         datosIn(i) = CType(nudEB_KeepAlive.Value * 10, Byte) : i += 1
-                    Case 2
+                    Case ENUM_PUERTOS.Oceancom
                         datosIn(i) = CType(cmbOC_TipoComm.SelectedIndex + 1, Byte) : i += 1
                         datosIn(i) = CType(cmbOC_Baudrate.SelectedIndex, Byte) : i += 1
                         datosIn(i) = CType(cmbOC_ResetOutput.SelectedIndex, Byte) : i += 1
@@ -162,7 +162,7 @@ Partial Public Class Form1
                         datosIn(i) = 0 : i += 1
                         datosIn(i) = 0 : i += 1
                         datosIn(i) = CType(nudOC_KeepAlive.Value * 10, Byte) : i += 1
-                    Case 3
+                    Case ENUM_PUERTOS.EMA
                         datosIn(i) = CType(cmbEMA_TipoComm.SelectedIndex + 1, Byte) : i += 1
                         datosIn(i) = CType(cmbEMA_Baudrate.SelectedIndex, Byte) : i += 1
                         datosIn(i) = CType(cmbEMA_ResetOutput.SelectedIndex, Byte) : i += 1
@@ -187,7 +187,7 @@ Partial Public Class Form1
                 ReDim datosIn(7 - 1)
                 i = 0
                 Select Case cmbCanal3.SelectedIndex '//1 EIA-485 //2 SERIE_OC //3 EMA
-                    Case 1
+                    Case ENUM_PUERTOS.BaseStation
                         datosIn(i) = CType(cmbEB_TipoComm.SelectedIndex + 1, Byte) : i += 1
                         datosIn(i) = CType(cmbEB_Baudrate.SelectedIndex, Byte) : i += 1
                         datosIn(i) = CType(cmbEB_ResetOutput.SelectedIndex, Byte) : i += 1
@@ -195,7 +195,7 @@ Partial Public Class Form1
                         datosIn(i) = 0 : i += 1
                         datosIn(i) = 0 : i += 1
                         datosIn(i) = CType(nudEB_KeepAlive.Value * 10, Byte) : i += 1
-                    Case 2
+                    Case ENUM_PUERTOS.Oceancom
                         datosIn(i) = CType(cmbOC_TipoComm.SelectedIndex + 1, Byte) : i += 1
                         datosIn(i) = CType(cmbOC_Baudrate.SelectedIndex, Byte) : i += 1
                         datosIn(i) = CType(cmbOC_ResetOutput.SelectedIndex, Byte) : i += 1
@@ -203,7 +203,7 @@ Partial Public Class Form1
                         datosIn(i) = 0 : i += 1
                         datosIn(i) = 0 : i += 1
                         datosIn(i) = CType(nudOC_KeepAlive.Value * 10, Byte) : i += 1
-                    Case 3
+                    Case ENUM_PUERTOS.EMA
                         datosIn(i) = CType(cmbEMA_TipoComm.SelectedIndex + 1, Byte) : i += 1
                         datosIn(i) = CType(cmbEMA_Baudrate.SelectedIndex, Byte) : i += 1
                         datosIn(i) = CType(cmbEMA_ResetOutput.SelectedIndex, Byte) : i += 1

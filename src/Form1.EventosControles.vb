@@ -196,13 +196,13 @@ Partial Public Class Form1
             Dim lstTramas As New List(Of Byte())
             Dim vLenData As Integer
 
-            vLenData = 112
+            vLenData = CTE_POSINI_TRAMA_4 - CTE_POSINI_TRAMA_1
             Dim Trama_111_111 As Byte()
             ReDim Trama_111_111(vLenData - 1)
             For i As Integer = 0 To vLenData - 1
                 Trama_111_111(i) = &HFF
             Next
-            Trama_111_111 = MontarTrama_EscrituraGeneral(1, 0, Trama_111_111, 0)
+            Trama_111_111 = MontarTrama_EscrituraGeneral(1, 0, Trama_111_111, CTE_POSINI_TRAMA_1)
             lstTramas.Add(ArrayCopy(Trama_111_111))
 
             vLenData = 58
@@ -210,7 +210,7 @@ Partial Public Class Form1
             For i As Integer = 0 To vLenData - 1
                 Trama_111_111(i) = &HFF
             Next
-            Trama_111_111 = MontarTrama_EscrituraGeneral(1, 0, Trama_111_111, 112)
+            Trama_111_111 = MontarTrama_EscrituraGeneral(1, 0, Trama_111_111, CTE_POSINI_TRAMA_4)
             lstTramas.Add(ArrayCopy(Trama_111_111))
 
             Return lstTramas

@@ -35,7 +35,7 @@ Partial Public Class Form1
             Aux = Aux / Datos.Length
 
             ' The "not recorded" check runs only on the first block, at position 0.
-            If PosIni = 0 Then
+            If PosIni = CTE_POSINI_TRAMA_1 Then
                 If Aux = 255 Then
                     MsgBox("It is not possible to read the beacon configuration as it has not been recorded.", MsgBoxStyle.Information)
                     Return False
