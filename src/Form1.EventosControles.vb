@@ -10,57 +10,57 @@ Partial Public Class Form1
 
 #Region "Eventos_Controles"
 
-    Private Sub NudExt_Min3_ValueChanged(sender As Object, e As EventArgs) Handles nudExt_Min3.TextChanged
+    Private Sub NudExt_Min3_TextChanged(sender As Object, e As EventArgs) Handles nudExt_Min3.TextChanged
         ' Refills a cleared box with "0" so the field is never left empty. The same applies to the
         ' handlers below.
         If nudExt_Min3.Text = "" Then nudExt_Min3.Text = "0"
     End Sub
-    Private Sub NudExt_Temp4_ValueChanged(sender As Object, e As EventArgs) Handles nudExt_Temp4.TextChanged
+    Private Sub NudExt_Temp4_TextChanged(sender As Object, e As EventArgs) Handles nudExt_Temp4.TextChanged
         If nudExt_Temp4.Text = "" Then nudExt_Temp4.Text = "0"
     End Sub
-    Private Sub NudExt_Min4_ValueChanged(sender As Object, e As EventArgs) Handles nudExt_Min4.TextChanged
+    Private Sub NudExt_Min4_TextChanged(sender As Object, e As EventArgs) Handles nudExt_Min4.TextChanged
         If nudExt_Min4.Text = "" Then nudExt_Min4.Text = "0"
     End Sub
-    Private Sub NudAn1_vBatAl_ON_ValueChanged(sender As Object, e As EventArgs) Handles nudAn1_vBatAl_ON.TextChanged
+    Private Sub NudAn1_vBatAl_ON_TextChanged(sender As Object, e As EventArgs) Handles nudAn1_vBatAl_ON.TextChanged
         If nudAn1_vBatAl_ON.Text = "" Then nudAn1_vBatAl_ON.Text = "0"
     End Sub
-    Private Sub NudAn1_vBatAl_OFF_ValueChanged(sender As Object, e As EventArgs) Handles nudAn1_vBatAl_OFF.TextChanged
+    Private Sub NudAn1_vBatAl_OFF_TextChanged(sender As Object, e As EventArgs) Handles nudAn1_vBatAl_OFF.TextChanged
         If nudAn1_vBatAl_OFF.Text = "" Then nudAn1_vBatAl_OFF.Text = "0"
     End Sub
-    Private Sub NudAn1_FactA_ValueChanged(sender As Object, e As EventArgs) Handles nudAn1_FactA.TextChanged
+    Private Sub NudAn1_FactA_TextChanged(sender As Object, e As EventArgs) Handles nudAn1_FactA.TextChanged
         If nudAn1_FactA.Text = "" Then nudAn1_FactA.Text = "0"
     End Sub
-    Private Sub NudAn1_FactB_ValueChanged(sender As Object, e As EventArgs) Handles nudAn1_FactB.TextChanged
+    Private Sub NudAn1_FactB_TextChanged(sender As Object, e As EventArgs) Handles nudAn1_FactB.TextChanged
         If nudAn1_FactB.Text = "" Then nudAn1_FactB.Text = "0"
     End Sub
-    Private Sub NudAn2_vBatAl_ON_ValueChanged(sender As Object, e As EventArgs) Handles nudAn2_vBatAl_ON.TextChanged
+    Private Sub NudAn2_vBatAl_ON_TextChanged(sender As Object, e As EventArgs) Handles nudAn2_vBatAl_ON.TextChanged
         If nudAn2_vBatAl_ON.Text = "" Then nudAn2_vBatAl_ON.Text = "0"
     End Sub
-    Private Sub NudAn2_vBatAl_OFF_ValueChanged(sender As Object, e As EventArgs) Handles nudAn2_vBatAl_OFF.TextChanged
+    Private Sub NudAn2_vBatAl_OFF_TextChanged(sender As Object, e As EventArgs) Handles nudAn2_vBatAl_OFF.TextChanged
         If nudAn2_vBatAl_OFF.Text = "" Then nudAn2_vBatAl_OFF.Text = "0"
     End Sub
-    Private Sub NudAn2_FactA_ValueChanged(sender As Object, e As EventArgs) Handles nudAn2_FactA.TextChanged
+    Private Sub NudAn2_FactA_TextChanged(sender As Object, e As EventArgs) Handles nudAn2_FactA.TextChanged
         If nudAn2_FactA.Text = "" Then nudAn2_FactA.Text = "0"
     End Sub
-    Private Sub NudAn2_FactB_ValueChanged(sender As Object, e As EventArgs) Handles nudAn2_FactB.TextChanged
+    Private Sub NudAn2_FactB_TextChanged(sender As Object, e As EventArgs) Handles nudAn2_FactB.TextChanged
         If nudAn2_FactB.Text = "" Then nudAn2_FactB.Text = "0"
     End Sub
-    Private Sub NudPowerBatON_ValueChanged(sender As Object, e As EventArgs) Handles nudPowerBatON.TextChanged
+    Private Sub NudPowerBatON_TextChanged(sender As Object, e As EventArgs) Handles nudPowerBatON.TextChanged
         If nudPowerBatON.Text = "" Then nudPowerBatON.Text = "0"
     End Sub
-    Private Sub NudPowerBatOFF_ValueChanged(sender As Object, e As EventArgs) Handles nudPowerBatOFF.TextChanged
+    Private Sub NudPowerBatOFF_TextChanged(sender As Object, e As EventArgs) Handles nudPowerBatOFF.TextChanged
         If nudPowerBatOFF.Text = "" Then nudPowerBatOFF.Text = "0"
     End Sub
-    Private Sub NudEMA_RetardoIni_ValueChanged(sender As Object, e As EventArgs) Handles nudEMA_RetardoIni.TextChanged
+    Private Sub NudEMA_RetardoIni_TextChanged(sender As Object, e As EventArgs) Handles nudEMA_RetardoIni.TextChanged
         If nudEMA_RetardoIni.Text = "" Then nudEMA_RetardoIni.Text = "0"
     End Sub
-    Private Sub NudEMA_SampleInterval_ValueChanged(sender As Object, e As EventArgs) Handles nudEMA_SampleInterval.TextChanged
+    Private Sub NudEMA_SampleInterval_TextChanged(sender As Object, e As EventArgs) Handles nudEMA_SampleInterval.TextChanged
         If nudEMA_SampleInterval.Text = "" Then nudEMA_SampleInterval.Text = "0"
     End Sub
-    Private Sub NudEMA_TimeOut_ValueChanged(sender As Object, e As EventArgs) Handles nudEMA_TimeOut.TextChanged
+    Private Sub NudEMA_TimeOut_TextChanged(sender As Object, e As EventArgs) Handles nudEMA_TimeOut.TextChanged
         If nudEMA_TimeOut.Text = "" Then nudEMA_TimeOut.Text = "0"
     End Sub
-    Private Sub cmbEMA_WinDir_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cmbCanal2.KeyPress, cmbExt_Func1.KeyPress, cmbExt_State1.KeyPress, cmbExt_Func2.KeyPress, cmbExt_State2.KeyPress, cmbExt_Func3.KeyPress, cmbExt_State3.KeyPress,
+    Private Sub Combos_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cmbCanal2.KeyPress, cmbExt_Func1.KeyPress, cmbExt_State1.KeyPress, cmbExt_Func2.KeyPress, cmbExt_State2.KeyPress, cmbExt_Func3.KeyPress, cmbExt_State3.KeyPress,
         cmbExtOut_State4.KeyPress, cmbExtOut_State1.KeyPress, cmbExtOut_State2.KeyPress, cmbExtOut_State3.KeyPress, cmbExt_Func4.KeyPress, cmbExt_State4.KeyPress, cmbAn1_FactB_Signo.KeyPress, cmbAn2_FactB_Signo.KeyPress, cmbCanal3.KeyPress,
         cmbAIS_ErrorLight.KeyPress, cmbAIS_Light.KeyPress, cmbAIS_ResetOutput.KeyPress, cmbEB_ResetOutput.KeyPress, cmbEB_Baudrate.KeyPress, cmbEB_TipoComm.KeyPress, cmbOC_ResetOutput.KeyPress, cmbOC_Baudrate.KeyPress, cmbOC_TipoComm.KeyPress,
         cmbEMA_WinDir.KeyPress, cmbEMA_ResetOutput.KeyPress, cmbEMA_Baudrate.KeyPress, cmbEMA_TipoComm.KeyPress, cmbAIS_Baudrate.KeyPress, cmbAIS_TipoComm.KeyPress
@@ -220,7 +220,7 @@ Partial Public Class Form1
         Return Nothing
     End Function
 
-    Private Sub NudEMA_TimeOut_ValueChanged_1(sender As Object, e As EventArgs) Handles nudEMA_TimeOut.ValueChanged
+    Private Sub NudEMA_TimeOut_ValueChanged(sender As Object, e As EventArgs) Handles nudEMA_TimeOut.ValueChanged
         ' Lowering Maximum below the current sample interval makes NumericUpDown pull that value
         ' down too. For example, with timeout 30 and interval 60, the interval becomes 30.
         nudEMA_SampleInterval.Maximum = nudEMA_TimeOut.Value

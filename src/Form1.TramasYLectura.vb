@@ -513,7 +513,7 @@ stop_comunicacion: RespuestaValorada = "StopComunicacion"
         nudExt_Min4.Visible = (cmbExt_Func4.SelectedIndex = 1)
     End Sub
 
-    Private Sub NudLatA_min_ValueChanged(sender As Object, e As EventArgs) Handles nudLatA_min.TextChanged, nudLatA_grados.TextChanged
+    Private Sub NudLatA_min_TextChanged(sender As Object, e As EventArgs) Handles nudLatA_min.TextChanged, nudLatA_grados.TextChanged
         ' At 90 degrees of latitude the minutes are forced to 0, so the value cannot exceed 90.
         ' Empty text is put back to "0" so the field is never blank.
         If nudLatA_grados.Value = 90 Then
@@ -528,7 +528,7 @@ stop_comunicacion: RespuestaValorada = "StopComunicacion"
         End If
     End Sub
 
-    Private Sub NudLonA_min_ValueChanged(sender As Object, e As EventArgs) Handles nudLonA_min.TextChanged, nudLonA_grados.TextChanged
+    Private Sub NudLonA_min_TextChanged(sender As Object, e As EventArgs) Handles nudLonA_min.TextChanged, nudLonA_grados.TextChanged
         ' At 180 degrees of longitude the minutes are forced to 0.
         If nudLonA_grados.Value = 180 Then
             nudLonA_min.Value = 0
@@ -542,7 +542,7 @@ stop_comunicacion: RespuestaValorada = "StopComunicacion"
         End If
     End Sub
 
-    Private Sub NudLatB_min_ValueChanged(sender As Object, e As EventArgs) Handles nudLatB_min.TextChanged, nudLatB_grados.TextChanged
+    Private Sub NudLatB_min_TextChanged(sender As Object, e As EventArgs) Handles nudLatB_min.TextChanged, nudLatB_grados.TextChanged
         If nudLatB_grados.Value = 90 Then
             nudLatB_min.Value = 0
         End If
@@ -555,7 +555,7 @@ stop_comunicacion: RespuestaValorada = "StopComunicacion"
         End If
     End Sub
 
-    Private Sub NudLonB_min_ValueChanged(sender As Object, e As EventArgs) Handles nudLonB_min.TextChanged, nudLonB_grados.TextChanged
+    Private Sub NudLonB_min_TextChanged(sender As Object, e As EventArgs) Handles nudLonB_min.TextChanged, nudLonB_grados.TextChanged
         If nudLonB_grados.Value = 180 Then
             nudLonB_min.Value = 0
         End If
@@ -568,55 +568,55 @@ stop_comunicacion: RespuestaValorada = "StopComunicacion"
         End If
     End Sub
 
-    Private Sub NudExtOut_Temp1_ValueChanged(sender As Object, e As EventArgs) Handles nudExtOut_Temp1.TextChanged
+    Private Sub NudExtOut_Temp1_TextChanged(sender As Object, e As EventArgs) Handles nudExtOut_Temp1.TextChanged
         If nudExtOut_Temp1.Text = "" Then
             nudExtOut_Temp1.Text = "0"
         End If
     End Sub
 
-    Private Sub NudExtOut_Temp2_ValueChanged(sender As Object, e As EventArgs) Handles nudExtOut_Temp2.TextChanged
+    Private Sub NudExtOut_Temp2_TextChanged(sender As Object, e As EventArgs) Handles nudExtOut_Temp2.TextChanged
         If nudExtOut_Temp2.Text = "" Then
             nudExtOut_Temp2.Text = "0"
         End If
     End Sub
 
-    Private Sub NudExtOut_Temp3_ValueChanged(sender As Object, e As EventArgs) Handles nudExtOut_Temp3.TextChanged
+    Private Sub NudExtOut_Temp3_TextChanged(sender As Object, e As EventArgs) Handles nudExtOut_Temp3.TextChanged
         If nudExtOut_Temp3.Text = "" Then
             nudExtOut_Temp3.Text = "0"
         End If
     End Sub
 
-    Private Sub NudExtOut_Temp4_ValueChanged(sender As Object, e As EventArgs) Handles nudExtOut_Temp4.TextChanged
+    Private Sub NudExtOut_Temp4_TextChanged(sender As Object, e As EventArgs) Handles nudExtOut_Temp4.TextChanged
         If nudExtOut_Temp4.Text = "" Then
             nudExtOut_Temp4.Text = "0"
         End If
     End Sub
 
-    Private Sub NudExt_Temp1_ValueChanged(sender As Object, e As EventArgs) Handles nudExt_Temp1.TextChanged
+    Private Sub NudExt_Temp1_TextChanged(sender As Object, e As EventArgs) Handles nudExt_Temp1.TextChanged
         If nudExt_Temp1.Text = "" Then
             nudExt_Temp1.Text = "0"
         End If
     End Sub
 
-    Private Sub NudExt_Min1_ValueChanged(sender As Object, e As EventArgs) Handles nudExt_Min1.TextChanged
+    Private Sub NudExt_Min1_TextChanged(sender As Object, e As EventArgs) Handles nudExt_Min1.TextChanged
         If nudExt_Min1.Text = "" Then
             nudExt_Min1.Text = "0"
         End If
     End Sub
 
-    Private Sub NudExt_Temp2_ValueChanged(sender As Object, e As EventArgs) Handles nudExt_Temp2.TextChanged
+    Private Sub NudExt_Temp2_TextChanged(sender As Object, e As EventArgs) Handles nudExt_Temp2.TextChanged
         If nudExt_Temp2.Text = "" Then
             nudExt_Temp2.Text = "0"
         End If
     End Sub
 
-    Private Sub NudExt_Min2_ValueChanged(sender As Object, e As EventArgs) Handles nudExt_Min2.TextChanged
+    Private Sub NudExt_Min2_TextChanged(sender As Object, e As EventArgs) Handles nudExt_Min2.TextChanged
         If nudExt_Min2.Text = "" Then
             nudExt_Min2.Text = "0"
         End If
     End Sub
 
-    Private Sub NudExt_Temp3_ValueChanged(sender As Object, e As EventArgs) Handles nudExt_Temp3.TextChanged
+    Private Sub NudExt_Temp3_TextChanged(sender As Object, e As EventArgs) Handles nudExt_Temp3.TextChanged
         If nudExt_Temp3.Text = "" Then
             nudExt_Temp3.Text = "0"
         End If
