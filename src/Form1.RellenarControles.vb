@@ -18,25 +18,23 @@ Partial Public Class Form1
             ' The payload excludes the 11 header bytes and the last 2 bytes of the frame, so its
             ' length is TramaIn.Length - 13.
             Dim Datos() As Byte = New Byte((TramaIn.Length - 1) - 13) {}
-            Dim IntAux As Integer
-            Dim strAux As String = ""
-            Dim Aux As Double
-            Dim Aux2 As Long
-            Dim Aux3 As Byte
+            Dim Media As Double
+            Dim Factor As Long
+            Dim IntervaloMuestreo As Byte
             Dim i As Integer
 
             Array.Copy(TramaIn, 11, Datos, 0, TramaIn.Length - 13)
             ' The average of the payload bytes is 255 only when every byte is 255, which is taken
             ' to mean the beacon was never configured.
-            Aux = 0
+            Media = 0
             For i = 0 To Datos.Length - 1
-                Aux = Aux + Datos(i)
+                Media = Media + Datos(i)
             Next
-            Aux = Aux / Datos.Length
+            Media = Media / Datos.Length
 
             ' The "not recorded" check runs only on the first block, at position 0.
             If PosIni = CTE_POSINI_TRAMA_1 Then
-                If Aux = 255 Then
+                If Media = 255 Then
                     MsgBox("It is not possible to read the beacon configuration as it has not been recorded.", MsgBoxStyle.Information)
                     Return False
                 End If
@@ -167,7 +165,7 @@ Partial Public Class Form1
 
                         ' The sample interval byte comes before the timeout in the frame, but it
                         ' can only be applied once the timeout is known.
-                        Aux3 = Datos(Pos)
+                        IntervaloMuestreo = Datos(Pos)
                         Pos = Pos + 1
 
                         cmbEMA_WinDir.SelectedIndex = Verificar_Limites_Control(Datos(Pos), cmbEMA_WinDir, "EMA: Wind dir)")
@@ -180,7 +178,7 @@ Partial Public Class Form1
                         ' maximum is set before the value, e.g. a timeout of 30 limits the
                         ' interval to 30.
                         nudEMA_SampleInterval.Maximum = nudEMA_TimeOut.Value
-                        nudEMA_SampleInterval.Value = Verificar_Limites_Control(Aux3, nudEMA_SampleInterval, "EMA: Sample interval")
+                        nudEMA_SampleInterval.Value = Verificar_Limites_Control(IntervaloMuestreo, nudEMA_SampleInterval, "EMA: Sample interval")
                         Pos = Pos + 5
 
                     Case ENUM_PUERTOS.Deshabilitado
@@ -233,7 +231,7 @@ Partial Public Class Form1
                         nudEMA_RetardoIni.Value = Verificar_Limites_Control(Datos(Pos), nudEMA_RetardoIni, "EMA: Initial delay")
                         Pos = Pos + 1
 
-                        Aux3 = Datos(Pos)
+                        IntervaloMuestreo = Datos(Pos)
                         Pos = Pos + 1
 
                         cmbEMA_WinDir.SelectedIndex = Verificar_Limites_Control(Datos(Pos), cmbEMA_WinDir, "EMA: Wind dir)")
@@ -243,7 +241,7 @@ Partial Public Class Form1
                         Pos = Pos + 1
 
                         nudEMA_SampleInterval.Maximum = nudEMA_TimeOut.Value
-                        nudEMA_SampleInterval.Value = Verificar_Limites_Control(Aux3, nudEMA_SampleInterval, "EMA: Sample interval")
+                        nudEMA_SampleInterval.Value = Verificar_Limites_Control(IntervaloMuestreo, nudEMA_SampleInterval, "EMA: Sample interval")
                         Pos = Pos + 5
 
                     Case ENUM_PUERTOS.Deshabilitado
@@ -342,23 +340,22 @@ Partial Public Class Form1
                 nudAn1_vBatAl_OFF.Value = Verificar_Limites_Control((Datos(Pos) * 256 + Datos(Pos + 1)) / 100, nudAn1_vBatAl_OFF, "An 1: Battery Alarm OFF")
                 Pos = Pos + 2
 
-                Aux2 = 0
-                ' Factor A is a 3-byte unsigned value in hundredths. Aux2 is Long so the full
+                ' Factor A is a 3-byte unsigned value in hundredths. Factor is Long so the full
                 ' range fits.
-                Aux2 = BytesToUint32(Datos, Pos, 3)
+                Factor = BytesToUint32(Datos, Pos, 3)
                 Pos = Pos + 3
-                nudAn1_FactA.Value = Verificar_Limites_Control(Aux2 / 100, nudAn1_FactA, "An 1: Factor A")
+                nudAn1_FactA.Value = Verificar_Limites_Control(Factor / 100, nudAn1_FactA, "An 1: Factor A")
 
-                Aux2 = BytesToUint32(Datos, Pos, 4)
+                Factor = BytesToUint32(Datos, Pos, 4)
                 Pos = Pos + 4
                 ' Values from 2147483648 up encode negatives as 2147483648 minus the value, e.g.
                 ' 2147483748 gives -100. Exactly 2147483648 is a negative zero and gives 0.
-                Aux2 = IIf(Aux2 >= 2147483648, 2147483648 - Aux2, Aux2)
+                Factor = IIf(Factor >= 2147483648, 2147483648 - Factor, Factor)
 
                 ' Index 1 of the sign combo means negative. The box shows the magnitude in
                 ' hundredths, e.g. -100 shows 1.00.
-                cmbAn1_FactB_Signo.SelectedIndex = IIf(Aux2 < 0, 1, 0)
-                nudAn1_FactB.Value = Verificar_Limites_Control(Math.Abs(Aux2) / 100, nudAn1_FactB, "An 1: Factor B")
+                cmbAn1_FactB_Signo.SelectedIndex = IIf(Factor < 0, 1, 0)
+                nudAn1_FactB.Value = Verificar_Limites_Control(Math.Abs(Factor) / 100, nudAn1_FactB, "An 1: Factor B")
 
                 nudAn2_vBatAl_ON.Value = Verificar_Limites_Control((Datos(Pos) * 256 + Datos(Pos + 1)) / 100, nudAn2_vBatAl_ON, "An 2: Battery Alarm ON")
                 Pos = Pos + 2
@@ -366,15 +363,15 @@ Partial Public Class Form1
                 nudAn2_vBatAl_OFF.Value = Verificar_Limites_Control((Datos(Pos) * 256 + Datos(Pos + 1)) / 100, nudAn2_vBatAl_OFF, "An 2: Battery Alarm OFF")
                 Pos = Pos + 2
 
-                Aux2 = BytesToUint32(Datos, Pos, 3)
+                Factor = BytesToUint32(Datos, Pos, 3)
                 Pos = Pos + 3
-                nudAn2_FactA.Value = Verificar_Limites_Control(Aux2 / 100, nudAn2_FactA, "An 2: Factor A")
+                nudAn2_FactA.Value = Verificar_Limites_Control(Factor / 100, nudAn2_FactA, "An 2: Factor A")
 
-                Aux2 = BytesToUint32(Datos, Pos, 4)
+                Factor = BytesToUint32(Datos, Pos, 4)
                 Pos = Pos + 4
-                Aux2 = IIf(Aux2 >= 2147483648, 2147483648 - Aux2, Aux2)
-                cmbAn2_FactB_Signo.SelectedIndex = IIf(Aux2 < 0, 1, 0)
-                nudAn2_FactB.Value = Verificar_Limites_Control(Math.Abs(Aux2) / 100, nudAn2_FactB, "An 2: Factor B")
+                Factor = IIf(Factor >= 2147483648, 2147483648 - Factor, Factor)
+                cmbAn2_FactB_Signo.SelectedIndex = IIf(Factor < 0, 1, 0)
+                nudAn2_FactB.Value = Verificar_Limites_Control(Math.Abs(Factor) / 100, nudAn2_FactB, "An 2: Factor B")
 
                 nudPowerBatON.Value = Verificar_Limites_Control((Datos(Pos) * 256 + Datos(Pos + 1)) / 100, nudPowerBatON, "Power: Battery Alarm ON")
                 Pos = Pos + 2
