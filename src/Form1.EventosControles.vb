@@ -197,21 +197,21 @@ Partial Public Class Form1
             Dim vLenData As Integer
 
             vLenData = CTE_POSINI_TRAMA_4 - CTE_POSINI_TRAMA_1
-            Dim Trama_111_111 As Byte()
-            ReDim Trama_111_111(vLenData - 1)
+            Dim TramaBorrado As Byte()
+            ReDim TramaBorrado(vLenData - 1)
             For i As Integer = 0 To vLenData - 1
-                Trama_111_111(i) = &HFF
+                TramaBorrado(i) = &HFF
             Next
-            Trama_111_111 = MontarTrama_EscrituraGeneral(1, 0, Trama_111_111, CTE_POSINI_TRAMA_1)
-            lstTramas.Add(ArrayCopy(Trama_111_111))
+            TramaBorrado = MontarTrama_EscrituraGeneral(1, 0, TramaBorrado, CTE_POSINI_TRAMA_1)
+            lstTramas.Add(ArrayCopy(TramaBorrado))
 
             vLenData = 58
-            ReDim Trama_111_111(vLenData - 1)
+            ReDim TramaBorrado(vLenData - 1)
             For i As Integer = 0 To vLenData - 1
-                Trama_111_111(i) = &HFF
+                TramaBorrado(i) = &HFF
             Next
-            Trama_111_111 = MontarTrama_EscrituraGeneral(1, 0, Trama_111_111, CTE_POSINI_TRAMA_4)
-            lstTramas.Add(ArrayCopy(Trama_111_111))
+            TramaBorrado = MontarTrama_EscrituraGeneral(1, 0, TramaBorrado, CTE_POSINI_TRAMA_4)
+            lstTramas.Add(ArrayCopy(TramaBorrado))
 
             Return lstTramas
         Catch ex As Exception
