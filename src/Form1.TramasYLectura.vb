@@ -65,14 +65,14 @@ Partial Public Class Form1
                                                  Optional ByVal MAX_REINTENTOS As Integer = 2) As Byte()
 
         Dim iCountRetardoRespuesta As Integer = 0
-        On Error GoTo 1
+        On Error GoTo error_ejecucion
         Dim iPosCabeceraTrama As Integer = 0
 
         ' Bytes left over from an earlier exchange are dropped so they cannot be taken as this
         ' reply.
         mvarDatosRecibidosCOM = {}
 
-        Dim TramaResp_Path As Byte() = Nothing
+        Dim TramaRespuesta As Byte() = Nothing
 
         Dim verificadoOK As Boolean = False
 
@@ -85,9 +85,9 @@ Partial Public Class Form1
                 lblIntento.Visible = True
                 lblIntento.Text = "Retry: " & iReintentos & "/" & MAX_REINTENTOS
             End If
-            TramaResp_Path = Nothing
+            TramaRespuesta = Nothing
             '//===== ENVIAR TRAMA POR EL CANAL
-            If EnviarTramaXserial(TramaIn) Then
+            If EnviarTramaPorCanal(TramaIn) Then
                 '//========== Inicializar tiempo de espera de respuesta
                 Dim CountTimeRetardoComunicaciones As DateTime = Now.AddMilliseconds(MAX_RETARDO_COMUNICACIONES)
                 Do
@@ -102,39 +102,39 @@ Partial Public Class Form1
                         CountTimeRetardoComunicaciones = Now.AddMilliseconds(MAX_RETARDO_COMUNICACIONES)
                         mvarProcesoConexionError = True
                         If iCountRetardoRespuesta >= MAX_REINTENTOS Then
-                            GoTo 2
+                            GoTo time_out
                         Else
                             Exit Do
                         End If
                     End If
-                    If mvarProcesoConexionError And iCountRetardoRespuesta >= MAX_REINTENTOS Then GoTo 2
+                    If mvarProcesoConexionError And iCountRetardoRespuesta >= MAX_REINTENTOS Then GoTo time_out
                     If Not IsNothing(mvarDatosRecibidosCOM) AndAlso mvarDatosRecibidosCOM.Length > 0 Then
                         Dim aux As Byte() = mvarDatosRecibidosCOM
                         mvarDatosRecibidosCOM = {}
                         '//==== Esperar a recibir los datos en el buffer y componer una trama
-                        TramaResp_Path = If(TramaResp_Path Is Nothing,
-                                            aux, TramaResp_Path.Concat(aux).ToArray)
+                        TramaRespuesta = If(TramaRespuesta Is Nothing,
+                                            aux, TramaRespuesta.Concat(aux).ToArray)
                         ' Without a 35 byte there is no frame start, so the accumulated bytes are
                         ' discarded rather than kept growing.
-                        If Not TramaResp_Path.Contains(35) Then         '// Si no se ha localizado el inicio de trama -- > salir del bucle
-                            TramaResp_Path = Nothing
-                        Else : iPosCabeceraTrama = Array.IndexOf(TramaResp_Path, CByte(35))
+                        If Not TramaRespuesta.Contains(35) Then         '// Si no se ha localizado el inicio de trama -- > salir del bucle
+                            TramaRespuesta = Nothing
+                        Else : iPosCabeceraTrama = Array.IndexOf(TramaRespuesta, CByte(35))
                         End If
                     End If
                     ' Waits until the bytes from the header reach its length byte. Example: header
                     ' at 2 with length byte 20 needs at least 22 bytes.
-                    If Not IsNothing(TramaResp_Path) AndAlso
-                        TramaResp_Path.Length > iPosCabeceraTrama + 5 AndAlso
-                        TramaResp_Path.Length >= iPosCabeceraTrama + TramaResp_Path(iPosCabeceraTrama + 4) Then
-                        TramaResp_Path = FiltrarInicioTrama_VerificarTrama(TramaResp_Path, TramaIn, verificadoOK)
+                    If Not IsNothing(TramaRespuesta) AndAlso
+                        TramaRespuesta.Length > iPosCabeceraTrama + 5 AndAlso
+                        TramaRespuesta.Length >= iPosCabeceraTrama + TramaRespuesta(iPosCabeceraTrama + 4) Then
+                        TramaRespuesta = FiltrarInicioTrama_VerificarTrama(TramaRespuesta, TramaIn, verificadoOK)
                         If Not verificadoOK Then
                             ' A second pass verifies the next frame when the first one was
                             ' rejected and trimmed off.
-                            TramaResp_Path = FiltrarInicioTrama_VerificarTrama(TramaResp_Path, TramaIn, verificadoOK)
+                            TramaRespuesta = FiltrarInicioTrama_VerificarTrama(TramaRespuesta, TramaIn, verificadoOK)
                         End If
                         ' Recomputed because filtering may have removed everything before or
                         ' including the old header.
-                        iPosCabeceraTrama = Array.IndexOf(TramaResp_Path, CByte(35))
+                        iPosCabeceraTrama = Array.IndexOf(TramaRespuesta, CByte(35))
                         If verificadoOK Then
                             RespuestaValorada = "Ok"
                             Console.WriteLine("!!!!===== Verificación OK de trama ====!!!!")
@@ -143,12 +143,12 @@ Partial Public Class Form1
                     End If
                 Loop
 
-            Else : GoTo 4
+            Else : GoTo com_ocupado
             End If
         Next
 fin:
-        Return TramaResp_Path
-1:      Console.WriteLine("Error: " & Err.Number & " ==> " & Err.Description)
+        Return TramaRespuesta
+error_ejecucion: Console.WriteLine("Error: " & Err.Number & " ==> " & Err.Description)
         ' Error 5 marks the connection as failed and continues at the next statement. Every other
         ' error falls through to the "TimeOut" result below.
         If Err.Number = 5 Then
@@ -156,15 +156,15 @@ fin:
             Resume Next
         End If
         '//Error Time Out - Texto devuelto a ser mostrado en la cabecera del diálogo)
-2:      RespuestaValorada = "TimeOut"
-        Return TramaResp_Path
+time_out: RespuestaValorada = "TimeOut"
+        Return TramaRespuesta
 
         '//Cancelación Stop de la comunicación (Cancel boton de envio)
 stop_comunicacion: RespuestaValorada = "StopComunicacion"
-        Return TramaResp_Path
+        Return TramaRespuesta
 
-4:      RespuestaValorada = "COM_Ocupado"
-        Return TramaResp_Path
+com_ocupado: RespuestaValorada = "COM_Ocupado"
+        Return TramaRespuesta
     End Function
 
     Private Function Verificar_Trama(trama As Byte(), respuesta As Byte()) As Boolean
@@ -187,17 +187,17 @@ stop_comunicacion: RespuestaValorada = "StopComunicacion"
 
     ''' <summary>
     ''' Cuts the first frame starting with mvarCabeceraTramaRespuesta out of tramaRespuesta. On
-    ''' success it sets VerficacionOk and returns just that frame. If the frame fails verification,
+    ''' success it sets VerificacionOk and returns just that frame. If the frame fails verification,
     ''' it returns the bytes after it. If the frame is incomplete, it returns the buffer from the
     ''' header onward. With no header or on any exception, it returns the input unchanged.
     ''' </summary>
-    Public Function FiltrarInicioTrama_VerificarTrama(tramaRespuesta As Byte(), TramaOriginal As Byte(), ByRef VerficacionOk As Boolean) As Byte()
+    Public Function FiltrarInicioTrama_VerificarTrama(tramaRespuesta As Byte(), TramaOriginal As Byte(), ByRef VerificacionOk As Boolean) As Byte()
         Dim next_CabeceraTrama As Integer
         Dim newtrama As Byte()
         Dim indexFinTrama As Integer
         Dim buf() As Byte
         Try
-            VerficacionOk = False
+            VerificacionOk = False
             ' InStr gives a 1-based position, so 0 means not found. ASCII decoding maps every byte
             ' to exactly one character, even bytes above 127, so string positions line up with
             ' byte indexes.
@@ -215,7 +215,7 @@ stop_comunicacion: RespuestaValorada = "StopComunicacion"
                         ReDim newtrama(tramaRespuesta(next_CabeceraTrama + 4 - 1) - 1)
                         Array.Copy(tramaRespuesta, next_CabeceraTrama - 1, newtrama, 0, tramaRespuesta(next_CabeceraTrama + 4 - 1))
                         If Verificar_Trama(TramaOriginal, newtrama) Then
-                            VerficacionOk = True
+                            VerificacionOk = True
                             Return newtrama
                         Else
                             ' Keeps only the bytes after the rejected frame, so the next call can
@@ -241,13 +241,13 @@ stop_comunicacion: RespuestaValorada = "StopComunicacion"
         End Try
     End Function
 
-    Public Function EnviarTramaXserial(Trama As Byte()) As Boolean
+    Public Function EnviarTramaPorCanal(Trama As Byte()) As Boolean
         Try
             If cmbListaPuertos.Text = "IP" Then
                 '//Enviar trama vía TCP
                 If ClienteIP.EstoyConectado Then
                     '=== Debug console
-                    Console.WriteLine("EnviarTramaxSerial [" & Trama.Length & "] (" & Now.ToLongTimeString & "): " & String.Join(", ", Trama.Select(Function(b) b.ToString())) & vbNewLine)
+                    Console.WriteLine("EnviarTramaPorCanal [" & Trama.Length & "] (" & Now.ToLongTimeString & "): " & String.Join(", ", Trama.Select(Function(b) b.ToString())) & vbNewLine)
                     ClienteIP.EnviarDatos(Trama)
                     Return True
                 Else
