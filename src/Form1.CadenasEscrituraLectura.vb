@@ -446,14 +446,14 @@ Partial Public Class Form1
             ' IndexDireccion becomes 1, and it becomes 2^31 - v, zero or negative. Example:
             ' 2173498648 gives -26015000, /600000 = -43.3583, so 43 degrees, "21.5" minutes and
             ' index 1.
-            Dim longitud As Int64 = BytesToUint32(datosIn, posIni, 4)
+            Dim coordenada As Int64 = BytesToUint32(datosIn, posIni, 4)
 
-            IndexDireccion = IIf(longitud >= CLng(2 ^ 31), 1, 0)
-            longitud = IIf(longitud >= CLng(2 ^ 31), CLng(2 ^ 31) - longitud, longitud)
-            Dim auxDivisionEntera As Double
-            auxDivisionEntera = longitud / 600000
-            grados = CInt(Math.Truncate(auxDivisionEntera))
-            minutos = Math.Abs(Math.Round(((auxDivisionEntera - grados) * 60), 4))
+            IndexDireccion = IIf(coordenada >= CLng(2 ^ 31), 1, 0)
+            coordenada = IIf(coordenada >= CLng(2 ^ 31), CLng(2 ^ 31) - coordenada, coordenada)
+            Dim gradosDecimales As Double
+            gradosDecimales = coordenada / 600000
+            grados = CInt(Math.Truncate(gradosDecimales))
+            minutos = Math.Abs(Math.Round(((gradosDecimales - grados) * 60), 4))
             grados = Math.Abs(grados)
         Catch ex As Exception
             MsgBox(ex.Message, vbCritical)
