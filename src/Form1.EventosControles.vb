@@ -356,16 +356,13 @@ Partial Public Class Form1
     ''' </summary>
     Public Sub Mi_Sleep(ByVal MiliSegundosIn As Integer)
         Try
-            Dim temp1 As Date = Now
-            Dim temp2 As Date = temp1.AddMilliseconds(MiliSegundosIn)
-            Dim temp3 As Date = Now
-            While temp3 < temp2
+            Dim fin As Date = Now.AddMilliseconds(MiliSegundosIn)
+            While Now < fin
                 Try
                     Application.DoEvents()
                 Catch ex As Exception
 
                 End Try
-                temp3 = Now
             End While
         Catch ex As Exception
 
