@@ -127,7 +127,6 @@ Partial Public Class Form1
             For x As Integer = 0 To MessageAux.Length - 1
                 datosIn(i) = MessageAux(x) : i += 1
             Next
-            Bits6ToText(BytesToBits(MessageAux), 0, -1)
 
             Dim _trama As Byte()
             _trama = MontarTrama_EscrituraGeneral(1, 0,
@@ -294,7 +293,7 @@ Partial Public Class Form1
             ' Example: 1.25 with the flag gives 125 + 2147483648 = 2147483773. IIf evaluates both
             ' branches every time.
             bytesAux = Uint32ToBytes(CType(IIf(cmbAn1_FactB_Signo.SelectedIndex = 1,
-                                               CType(CType(Math.Truncate(nudAn1_FactB.Value * 100), UInt32), UInt32) + CLng(2 ^ 31),
+                                               CType(Math.Truncate(nudAn1_FactB.Value * 100), UInt32) + CLng(2 ^ 31),
                                                nudAn1_FactB.Value * 100), UInt32))
             If Not IsNothing(bytesAux) Then
                 datosIn(i) = bytesAux(0) : i += 1
@@ -317,7 +316,7 @@ Partial Public Class Form1
             Else : Return Nothing
             End If
             bytesAux = Uint32ToBytes(CType(IIf(cmbAn2_FactB_Signo.SelectedIndex = 1,
-                                               CType(CType(Math.Truncate(nudAn2_FactB.Value * 100), UInt32), UInt32) + CLng(2 ^ 31),
+                                               CType(Math.Truncate(nudAn2_FactB.Value * 100), UInt32) + CLng(2 ^ 31),
                                                nudAn2_FactB.Value * 100), UInt32))
             If Not IsNothing(bytesAux) Then
                 datosIn(i) = bytesAux(0) : i += 1

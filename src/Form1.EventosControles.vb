@@ -126,7 +126,7 @@ Partial Public Class Form1
     Private Sub BtnBorrarMemo_Click(sender As Object, e As EventArgs) Handles btnBorrarMemo.Click
         Try
             ' Only an explicit No aborts. Any other result continues to the wipe.
-            If MsgBox("All the configuration will be remove!! Are you sure??", CType(MsgBoxStyle.YesNo + MsgBoxStyle.Critical, MsgBoxStyle)) = MsgBoxResult.No Then
+            If MsgBox("All the configuration will be remove!! Are you sure??", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical) = MsgBoxResult.No Then
                 HabilitarControles(True) : Me.Cursor = Cursors.Default : Exit Sub
             End If
 
@@ -156,8 +156,7 @@ Partial Public Class Form1
     ''' </summary>
     Public Function Montar_y_EnviarTrama_BorradoMemoria(ByVal Comando As Integer) As Boolean
         Try
-            Dim t As New List(Of Byte())
-            t = MontarTrama_BorradoMemoria()
+            Dim t As List(Of Byte()) = MontarTrama_BorradoMemoria()
             If IsNothing(t) OrElse t.Count = 0 Then MsgBox("An error has occurred during the phase prior to requesting information.", MsgBoxStyle.Exclamation) : Return False
             Dim iRespuestaCorrecta As Integer = 0
             For i As Integer = 0 To t.Count - 1

@@ -226,7 +226,6 @@ Partial Public Class Form1
 
             'Obtiene la lista de COM disponibles
             Dim elPuerto As String
-            Dim myPort As New List(Of String)
             elCOMseleccionado = cmbListaPuertos.Text
 
             'Borramos combo

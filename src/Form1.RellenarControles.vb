@@ -59,7 +59,7 @@ Partial Public Class Form1
                 Pos = Pos + 1
 
                 ' Only the value 1 checks the box; any other byte leaves it unchecked.
-                chkAIS_Msg21.Checked = IIf(Datos(Pos) = 1, True, False)
+                chkAIS_Msg21.Checked = (Datos(Pos) = 1)
                 Pos = Pos + 1
 
                 cmbAIS_Light.SelectedIndex = Verificar_Limites_Control(Datos(Pos), cmbAIS_Light, "AIS: Light2")
@@ -69,7 +69,7 @@ Partial Public Class Form1
                 Pos = Pos + 1
 
 
-                chkAIS_Msg12.Checked = IIf(Datos(Pos) = 1, True, False)
+                chkAIS_Msg12.Checked = (Datos(Pos) = 1)
                 Pos = Pos + 1
 
                 '---trama 1

@@ -9,14 +9,13 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Returns Valor clamped to the control's limits as a string, telling the user when it was
-    ''' changed. The control is looked up again by name, so the first match in the form is used. Any
-    ''' control other than NumericUpDown or ComboBox gives 0, and so does any exception.
+    ''' changed. Any control other than NumericUpDown or ComboBox gives 0, and so does any exception.
     ''' </summary>
     Public Function Verificar_Limites_Control(Valor As String, Ctrl As Control, Nombre As String) As String
 
         Try
             If TypeOf (Ctrl) Is NumericUpDown Then
-                Dim nupControl As NumericUpDown = CType(Me.Controls.Find(Ctrl.Name, True)(0), NumericUpDown)
+                Dim nupControl As NumericUpDown = CType(Ctrl, NumericUpDown)
 
                 ' Non-numeric input becomes the minimum, but never below 0. Example: "abc" with
                 ' range [-10,10] gives 0, and with [1,50] gives 1.
@@ -34,7 +33,7 @@ Partial Public Class Form1
                 End If
                 Return Valor
             ElseIf TypeOf (Ctrl) Is ComboBox Then
-                Dim cmbControl As ComboBox = CType(Me.Controls.Find(Ctrl.Name, True)(0), ComboBox)
+                Dim cmbControl As ComboBox = CType(Ctrl, ComboBox)
 
                 ' Only an index at or above Items.Count is replaced by 0. A negative index is
                 ' returned as it is.
