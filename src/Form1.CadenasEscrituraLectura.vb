@@ -401,10 +401,10 @@ Partial Public Class Form1
         Try
             If IsNothing(TramaIn) Then Return False
             Dim RespuestaValorada As String = System.Text.Encoding.ASCII.GetString(TramaIn).Replace(vbNullChar, "")
-            Dim x = Split(RespuestaValorada, mvarCabeceraTramaRespuesta)
+            Dim partes = Split(RespuestaValorada, mvarCabeceraTramaRespuesta)
             ' Split gives more than two parts when the header appears more than once, and such a
             ' frame is refused.
-            If x.Length > 2 Then MsgBox("Wrong frame: " & RespuestaValorada, vbInformation) : Return False
+            If partes.Length > 2 Then MsgBox("Wrong frame: " & RespuestaValorada, vbInformation) : Return False
             ' Positions are read from the raw bytes, not from the text with nulls removed. A frame
             ' shorter than 11 bytes throws here and returns False through the Catch.
             Dim _tipoTelegrama As Byte = TramaIn(5)

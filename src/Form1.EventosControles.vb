@@ -6,8 +6,6 @@ Imports System.Net.Sockets
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    'Requerido por el Diseñador de Windows Forms
-
 #Region "Eventos_Controles"
 
     Private Sub NudExt_Min3_TextChanged(sender As Object, e As EventArgs) Handles nudExt_Min3.TextChanged
